@@ -1,0 +1,137 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports Microsoft.Office.Interop
+Imports System.Data.OleDb
+
+''' <summary>
+''' Writes a DataTable to ExportFilePath, which must be set before either export is called.
+''' </summary>
+Public Class Export
+
+    Dim _ExportFilePath As String
+    Property ExportFilePath() As String
+        Get
+            Return Me._ExportFilePath
+        End Get
+        Set(ByVal Value As String)
+            Me._ExportFilePath = Value
+        End Set
+    End Property
+
+    Public Function ExportToCSVFile(ByVal dt As DataTable) As Boolean
+        Dim line As String = ""
+        Dim ch As String = ""
+        Dim i As Integer = 0
+        Dim count As Integer = 0
+        Dim SaveFD As New SaveFileDialog
+
+        Dim OpenStream As StreamWriter = Nothing
+        Try
+            ' An existing file at this path is overwritten.
+            OpenStream = New StreamWriter(ExportFilePath)
+
+            For Each dc As DataColumn In dt.Columns
+                ' Columns named "sequence" in any case are left out of both the header and the
+                ' rows.
+                If dc.ColumnName.ToLower() <> "sequence" Then
+                    ' The separator comes before every field, so columns Id and Name give the line
+                    ' ", Id, Name".
+                    ch = ch & ", " & dc.ColumnName
+                End If
+            Next
+            OpenStream.WriteLine(ch)
+
+
+            For Each dr As DataRow In dt.Rows
+                For Each dc As DataColumn In dt.Columns
+                    If dc.ColumnName.ToLower() <> "sequence" Then
+                        line = line & ", " & dr(dc.ColumnName).ToString
+                    End If
+                Next
+                OpenStream.WriteLine(line)
+                line = ""
+            Next
+            Return True
+        Catch excep As Exception
+            Throw excep
+
+        Finally
+            If OpenStream IsNot Nothing Then
+                OpenStream.Flush()
+                OpenStream.Close()
+            End If
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Fills one object array, with headers in row 0 and data from row 1, then writes it to the
+    ''' sheet in a single Range assignment.
+    ''' </summary>
+    Public Function ExportToExcel(ByVal DT As DataTable) As Boolean
+        Dim i As Integer
+        Dim oXL As New Excel.ApplicationClass
+        Dim oWB As Excel.Workbook
+        Dim oSheet As Excel.Worksheet
+        oWB = oXL.Workbooks.Add()
+        Dim SheetNum As Integer
+
+
+        SheetNum = 1
+        Try
+            Dim r As Integer
+            Dim sheetName As String
+            Dim RangeString As String
+            Dim objData(DT.Rows.Count, DT.Columns.Count - 1) As Object
+
+            For i = 0 To DT.Columns.Count - 1
+                objData(0, i) = DT.Columns(i).ColumnName
+            Next
+            For i = 0 To DT.Columns.Count - 1
+                For r = 0 To DT.Rows.Count - 1
+                    objData(r + 1, i) = DT.Rows(r).ItemArray(i)
+                Next
+            Next
+            ' If the table has more than 26 columns, such as 30, the A1Style will be like "AD1".
+            'hence, the substring for the first character will be A
+            ' the substring for the 2nd Character will be D
+            Dim tempStr1 As String = String.Empty
+            'Storing all Letters of A1 style 
+            Dim a1StyleLetter As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
+            'Temporary length stroing variable
+            Dim tempLen As Integer = a1StyleLetter.Length
+            If DT.Columns.Count > tempLen Then
+                tempStr1 = a1StyleLetter.Substring(((DT.Columns.Count - 1) \ tempLen) - 1, 1)
+            End If
+            ' Handles up to 702 columns (ZZ); e.g. 53 columns gives 52 \ 26 - 1 = 1 ("B") and 52
+            ' Mod 26 = 0 ("A"), so "BA".
+            tempStr1 = tempStr1 + a1StyleLetter.Substring(((DT.Columns.Count - 1) Mod tempLen), 1)
+            'Storing the A1 style string , First letter will be Previous column's Alphabeth variable tempStr1
+            oSheet = CType(oWB.Sheets.Add(oWB.Sheets(SheetNum), , 1, Excel.XlSheetType.xlWorksheet), Excel.Worksheet)
+            ' Excel rejects sheet names over 31 characters or containing characters such as / or
+            ' *.
+            oSheet.Name = DT.TableName
+            ' The extra row is for the header: 10 rows and 30 columns give "A1:AD11".
+            RangeString = String.Format("A1:{0}{1}", tempStr1, DT.Rows.Count + 1)
+
+            oSheet.Range(RangeString).Value2 = objData
+            CType(oSheet.Rows(1), Microsoft.Office.Interop.Excel.Range).Font.Bold = True
+            oSheet = Nothing
+            ' Saved as XML Spreadsheet whatever extension ExportFilePath has.
+            oWB.SaveAs(ExportFilePath, Excel.XlFileFormat.xlXMLSpreadsheet, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
+            Return True
+        Catch ex As Exception
+            g_Logger.Write("Exporting to Excel failed" & ex.Message.ToString, True)
+            Throw ex
+        Finally
+            oWB.Close(True)
+            oWB = Nothing
+            oXL.Quit()
+            oXL = Nothing
+            ' Collecting and running finalizers releases the COM references so the Excel process
+            ' can exit after Quit.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+        End Try
+    End Function
+
+End Class
