@@ -34,12 +34,12 @@ Public Class Export
                 ' Columns named "sequence" in any case are left out of both the header and the
                 ' rows.
                 If dc.ColumnName.ToLower() <> "sequence" Then
-                    ' The separator comes before every field, so columns Id and Name give the line
-                    ' ", Id, Name".
+                    ' The separator is put before every field and dropped from the line's start
+                    ' when it is written, so columns Id and Name give the line "Id, Name".
                     ch = ch & ", " & dc.ColumnName
                 End If
             Next
-            OpenStream.WriteLine(ch)
+            OpenStream.WriteLine(Mid(ch, 3))
 
 
             For Each dr As DataRow In dt.Rows
@@ -48,7 +48,7 @@ Public Class Export
                         line = line & ", " & dr(dc.ColumnName).ToString
                     End If
                 Next
-                OpenStream.WriteLine(line)
+                OpenStream.WriteLine(Mid(line, 3))
                 line = ""
             Next
             Return True
