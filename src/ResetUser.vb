@@ -11,9 +11,9 @@ Public Class ResetUser
         Try
 
 
-            ' Paths of 14 characters or fewer are rejected; for example "C:\AbsPlus.mdb" is
-            ' exactly 14 and is refused.
-            If Me.txtDatabaseLocation.Text.Trim().Length > 14 Then
+            ' Paths of fewer than 14 characters are rejected; "C:\AbsPlus.mdb", exactly 14, is
+            ' a whole path and passes.
+            If Me.txtDatabaseLocation.Text.Trim().Length >= 14 Then
                 Call ResetUserAccountForOldVersion()
             Else
                 MessageBox.Show("Please type or locate path for AbsPlus.mdb file under 'Database Location'", "Reset User Account", MessageBoxButtons.OK)
@@ -144,7 +144,7 @@ Public Class ResetUser
         Try
 
 
-            If Me.txtDatabaseLocation.Text.Trim().Length > 14 Then
+            If Me.txtDatabaseLocation.Text.Trim().Length >= 14 Then
                 Call ResetUserAccountForNewVersion()
             Else
 
