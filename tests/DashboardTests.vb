@@ -4,10 +4,7 @@ Public Class DashboardTests
 
     <Fact>
     Public Sub AboutOpensInsideTheDashboard()
-        Dim dashboard As New Dashboard
-        dashboard.Show()
-        dashboard.AboutToolStripMenuItem.PerformClick()
-        Dim about As About = dashboard.MdiChildren.OfType(Of About)().Single()
+        Dim about As About = OpenFromMenu(Of About)(Function(d) d.AboutToolStripMenuItem)
         Assert.Equal("Abstract Plus Maintenance Tool", about.Label1.Text)
         Dim program As Assembly = GetType(About).Assembly
         Assert.Equal(program.GetCustomAttribute(Of AssemblyCompanyAttribute)().Company & vbCrLf & vbCrLf & "Version " & program.GetCustomAttribute(Of AssemblyInformationalVersionAttribute)().InformationalVersion, about.lblVersion.Text)

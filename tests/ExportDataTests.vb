@@ -3,13 +3,10 @@ Public Class ExportDataTests
     Private ReadOnly _db As New Databases
 
     ''' <summary>
-    ''' Opens Task > Export Data in a new Dashboard, as the menu does, and types the database path.
+    ''' Opens Task > Export Data and types the database path.
     ''' </summary>
     Private Shared Function OpenExportData(ByVal database As String) As ExportData
-        Dim dashboard As New Dashboard
-        dashboard.Show()
-        dashboard.ExportToolStripMenuItem.PerformClick()
-        Dim form As ExportData = dashboard.MdiChildren.OfType(Of ExportData)().Single()
+        Dim form As ExportData = OpenFromMenu(Of ExportData)(Function(d) d.ExportToolStripMenuItem)
         form.txtDatabaseLocation.Text = database
         Return form
     End Function

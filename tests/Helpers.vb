@@ -47,6 +47,19 @@ Friend Class Dialogs
     End Sub
 End Class
 
+Friend Module Menus
+    ''' <summary>
+    ''' Shows a new Dashboard, clicks the menu item that menu picks from it, as a user does, and
+    ''' returns the window that opened inside it.
+    ''' </summary>
+    Public Function OpenFromMenu(Of T As Form)(ByVal menu As Func(Of Dashboard, ToolStripMenuItem)) As T
+        Dim dashboard As New Dashboard
+        dashboard.Show()
+        menu(dashboard).PerformClick()
+        Return dashboard.MdiChildren.OfType(Of T)().Single()
+    End Function
+End Module
+
 ''' <summary>
 ''' SQLite files under .mdb names in a new temporary folder, as the OleDb stand-in reads them.
 ''' </summary>

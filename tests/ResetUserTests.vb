@@ -3,10 +3,7 @@ Public Class ResetUserTests
     Private ReadOnly _db As New Databases
 
     Private Shared Function OpenResetUser(ByVal database As String) As ResetUser
-        Dim dashboard As New Dashboard
-        dashboard.Show()
-        dashboard.ResetUserToolStripMenuItem.PerformClick()
-        Dim form As ResetUser = dashboard.MdiChildren.OfType(Of ResetUser)().Single()
+        Dim form As ResetUser = OpenFromMenu(Of ResetUser)(Function(d) d.ResetUserToolStripMenuItem)
         form.txtDatabaseLocation.Text = database
         Return form
     End Function
