@@ -36,7 +36,7 @@ Public Class Export
                 If dc.ColumnName.ToLower() <> "sequence" Then
                     ' The separator is put before every field and dropped from the line's start
                     ' when it is written, so columns Id and Name give the line "Id, Name".
-                    ch = ch & ", " & dc.ColumnName
+                    ch = ch & ", " & CsvField(dc.ColumnName)
                 End If
             Next
             OpenStream.WriteLine(Mid(ch, 3))
@@ -45,7 +45,7 @@ Public Class Export
             For Each dr As DataRow In dt.Rows
                 For Each dc As DataColumn In dt.Columns
                     If dc.ColumnName.ToLower() <> "sequence" Then
-                        line = line & ", " & dr(dc.ColumnName).ToString
+                        line = line & ", " & CsvField(dr(dc.ColumnName).ToString)
                     End If
                 Next
                 OpenStream.WriteLine(Mid(line, 3))
@@ -61,6 +61,15 @@ Public Class Export
                 OpenStream.Close()
             End If
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Puts a field that holds a comma, a quote or a line break in quotes and doubles its quotes,
+    ''' so that it stays one field of its line.
+    ''' </summary>
+    Private Function CsvField(ByVal field As String) As String
+        If field.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return field
+        Return """" & field.Replace("""", """""") & """"
     End Function
 
     ''' <summary>

@@ -18,13 +18,14 @@ Public Class ExportDataTests
     <Fact>
     Public Sub ExportDoctorsQueryWritesEveryRowWithoutSequence()
         g_IsAdminPasswordVerified = False
-        Dim form As ExportData = OpenExportData(MakeCustom("INSERT INTO DoctorQuery VALUES (1, 'D1', 'Why?'), (2, 'D2', 'How?')"))
+        Dim form As ExportData = OpenExportData(MakeCustom("INSERT INTO DoctorQuery VALUES (1, 'D1', 'Why?'), (2, 'D2', 'He asked ""how, then?""')"))
         Dim csv As String = Path.Combine(_db.Folder, "doctors.csv")
         Using dialogs As New Dialogs("<SYSTEM_PASSWORD>", "Yes", csv, "OK")
             form.btnExportDocQuery.PerformClick()
             Assert.StartsWith("Data exported Succesfully from DoctorQuery", dialogs.Messages.Last())
         End Using
-        Assert.Equal({"DocId, Question", "D1, Why?", "D2, How?"}, File.ReadAllLines(csv))
+        ' A field with a comma or a quote is quoted, so it stays one column.
+        Assert.Equal({"DocId, Question", "D1, Why?", "D2, ""He asked """"how, then?"""""""}, File.ReadAllLines(csv))
     End Sub
 
     <Fact>
