@@ -132,7 +132,7 @@ Public Class Export
             g_Logger.Write("Exporting to Excel failed" & ex.Message.ToString, True)
             Throw ex
         Finally
-            oWB.Close(True)
+            oWB.Close(False)
             oWB = Nothing
             oXL.Quit()
             oXL = Nothing
