@@ -19,7 +19,15 @@ Public Class ImportData
       MessageBox.Show("Please select either Append Data or Replace Data", "Importing data form Excel", MessageBoxButtons.OK)
       Exit Sub
     End If
-    ImportDataFromExcel("DocQuery")
+    Try
+      If ImportDataFromExcel("DocQuery") Then
+        MessageBox.Show("Data imported successfully", "Importing data form Excel", MessageBoxButtons.OK)
+      Else
+        MessageBox.Show("Importing Failed", "Importing data form Excel", MessageBoxButtons.OK)
+      End If
+    Catch ex As Exception
+      MessageBox.Show("Importing Failed " & vbCrLf & ex.Message, "Importing data form Excel", MessageBoxButtons.OK)
+    End Try
   End Sub
 
   ''' <summary>
