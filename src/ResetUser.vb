@@ -31,6 +31,7 @@ Public Class ResetUser
 
     Private Sub ResetUserAccountForOldVersion()
         Dim cnsAccessDBPath As String
+        Dim cnsAccessDB As String
         Dim strPassword As String
         Dim cmd As OleDbCommand
 
@@ -67,11 +68,11 @@ Public Class ResetUser
 
 
                 cnsAccessDBPath = Path.GetDirectoryName(Me.txtDatabaseLocation.Text.Trim())
-                GlobalVariables.g_cns = GlobalVariables.g_cns & Me.txtDatabaseLocation.Text.Trim()
+                cnsAccessDB = GlobalVariables.g_cns & Me.txtDatabaseLocation.Text.Trim()
 
                 ' Older databases open through the workgroup file AbstractPlus.mdw in the
                 ' database's folder and need both the user password and the database password.
-                GlobalVariables.g_OleDbConn.ConnectionString = String.Format("{0};User ID=AbstractPlus;Password=""{1}"";Mode=Share Deny None;Jet OLEDB:System database=""{2}\AbstractPlus.mdw"";OLE DB Services = -4;Jet OLEDB:Database Password={3};", GlobalVariables.g_cns, GlobalVariables.g_DBPassword, cnsAccessDBPath, GlobalVariables.g_DBPassword_Old)
+                GlobalVariables.g_OleDbConn.ConnectionString = String.Format("{0};User ID=AbstractPlus;Password=""{1}"";Mode=Share Deny None;Jet OLEDB:System database=""{2}\AbstractPlus.mdw"";OLE DB Services = -4;Jet OLEDB:Database Password={3};", cnsAccessDB, GlobalVariables.g_DBPassword, cnsAccessDBPath, GlobalVariables.g_DBPassword_Old)
                 GlobalVariables.g_OleDbConn.Open()
                 cmd.Connection = GlobalVariables.g_OleDbConn
                 cmd.CommandText = "DELETE FROM users"
@@ -94,6 +95,8 @@ Public Class ResetUser
             ShowMessage(ex.Message)
             MessageBox.Show("Failed to reset users " + vbNewLine + ex.Message, "Reset Users", MessageBoxButtons.OK)
 
+        Finally
+            GlobalVariables.g_OleDbConn.Close()
         End Try
     End Sub
 
@@ -165,6 +168,7 @@ Public Class ResetUser
     ''' </summary>
     Private Function ResetUserAccountForNewVersion() As Boolean
         Dim cnsAccessDBPath As String
+        Dim cnsAccessDB As String
         Dim strPassword As String
         Dim result As Object
 
@@ -197,7 +201,7 @@ Public Class ResetUser
                 End If
 
                 cnsAccessDBPath = Path.GetDirectoryName(Me.txtDatabaseLocation.Text.Trim())
-                GlobalVariables.g_cns = GlobalVariables.g_cns & Me.txtDatabaseLocation.Text.Trim()
+                cnsAccessDB = GlobalVariables.g_cns & Me.txtDatabaseLocation.Text.Trim()
                 ' Only the folder of the entered path is used; the file opened is always
                 ' Absplus.mdb in that folder, whatever file name was entered.
                 GlobalVariables.g_OleDbConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & cnsAccessDBPath & "\Absplus.mdb; Jet OLEDB:Database Password=" & GlobalVariables.g_DBPassword & ";"
