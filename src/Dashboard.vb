@@ -7,7 +7,7 @@ Public Class Dashboard
             frm.MdiParent = Me
             frm.Show()
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, "Resetting User Account", MessageBoxButtons.OK)
         End Try
 
     End Sub
