@@ -107,7 +107,7 @@ Public Class ResetUser
 
     End Sub
 
-    Private Sub AbstractPlusRevovery_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ResetUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim sb As New StringBuilder
         sb.Append("Note:")
         sb.Append(vbNewLine)
