@@ -225,7 +225,7 @@ Public Class DataManager
         Dim ds As System.Data.DataSet
         Dim dt As DataTable = New DataTable
         Try
-            myConnection = New OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;  Data Source=" & FileNameWithPath.Trim() & "; Extended Properties=" & Convert.ToChar(34).ToString() & "Excel 8.0;HDR=Yes;" & Convert.ToChar(34).ToString() & ";")
+            myConnection = New OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;  Data Source=" & FileNameWithPath.Trim() & "; Extended Properties=" & ControlChars.Quote & "Excel 8.0;HDR=Yes;" & ControlChars.Quote & ";")
 
             da = New OleDbDataAdapter("select * from [Sheet1$]", myConnection)
             ' Fill names its result "Table" by default, so the returned DataTable is named
