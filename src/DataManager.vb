@@ -141,7 +141,7 @@ Public Class DataManager
                 conn.Open()
             End If
             '----------------------------------------
-            Dim Sql As String = "SELECT * FROM " & TableName.ToString()
+            Dim Sql As String = "SELECT * FROM " & TableName
             Dim da As New OleDbDataAdapter(Sql, conn)
             dsTemp.Reset()
             da.Fill(dsTemp, TableName)

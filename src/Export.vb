@@ -129,7 +129,7 @@ Public Class Export
             oWB.SaveAs(ExportFilePath, Excel.XlFileFormat.xlXMLSpreadsheet, , , , , Excel.XlSaveAsAccessMode.xlExclusive)
             Return True
         Catch ex As Exception
-            g_Logger.Write("Exporting to Excel failed" & ex.Message.ToString, True)
+            g_Logger.Write("Exporting to Excel failed" & ex.Message, True)
             Throw ex
         Finally
             oWB.Close(False)

@@ -52,7 +52,7 @@ Public Class ExportData
             ExportToFile("DoctorQuery")
         Catch ex As Exception
             g_Logger.Write(ex.Message, False)
-            MessageBox.Show("Exporting Failed " & vbCrLf & ex.Message.ToString(), "Exporting Data from  DoctorQuery into CSV File", MessageBoxButtons.OK)
+            MessageBox.Show("Exporting Failed " & vbCrLf & ex.Message, "Exporting Data from  DoctorQuery into CSV File", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -70,7 +70,7 @@ Public Class ExportData
             ExportToFile("HospCodes")
         Catch ex As Exception
             g_Logger.Write(ex.Message, False)
-            MessageBox.Show("Exporting Failed " & vbCrLf & ex.Message.ToString(), "Exporting Data from  HospCode into CSV File", MessageBoxButtons.OK)
+            MessageBox.Show("Exporting Failed " & vbCrLf & ex.Message, "Exporting Data from  HospCode into CSV File", MessageBoxButtons.OK)
         End Try
     End Sub
 

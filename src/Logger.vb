@@ -60,7 +60,7 @@ Public Class Logger
 
     Catch ex As Exception
       ' Write failures are shown to the user rather than rethrown.
-      MessageBox.Show("Fail to write logfile" & vbCrLf & ex.Message.ToString, "Logger", MessageBoxButtons.OK)
+      MessageBox.Show("Fail to write logfile" & vbCrLf & ex.Message, "Logger", MessageBoxButtons.OK)
     End Try
 
   End Sub
