@@ -223,7 +223,6 @@ Public Class DataManager
         Dim myConnection As OleDbConnection = New OleDbConnection()
         Dim da As OleDbDataAdapter
         Dim ds As System.Data.DataSet
-        Dim dt As DataTable = New DataTable
         Try
             myConnection = New OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0;  Data Source=" & FileNameWithPath.Trim() & "; Extended Properties=" & ControlChars.Quote & "Excel 8.0;HDR=Yes;" & ControlChars.Quote & ";")
 
@@ -234,8 +233,7 @@ Public Class DataManager
             ds = New DataSet()
             ' Fill opens the closed connection itself and closes it again.
             da.Fill(ds)
-            dt = ds.Tables(0)
-            Return dt
+            Return ds.Tables(0)
         Catch ex As Exception
             g_Logger.Write("Problem found in GettingDataFromExcelFile" & vbNewLine & ex.Message, True)
             Throw ex

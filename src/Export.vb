@@ -21,9 +21,6 @@ Public Class Export
     Public Function ExportToCSVFile(ByVal dt As DataTable) As Boolean
         Dim line As String = ""
         Dim ch As String = ""
-        Dim i As Integer = 0
-        Dim count As Integer = 0
-        Dim SaveFD As New SaveFileDialog
 
         Dim OpenStream As StreamWriter = Nothing
         Try
@@ -88,7 +85,6 @@ Public Class Export
         SheetNum = 1
         Try
             Dim r As Integer
-            Dim sheetName As String
             Dim RangeString As String
             Dim objData(DT.Rows.Count, DT.Columns.Count - 1) As Object
 

@@ -168,7 +168,6 @@ Public Class ResetUser
     ''' </summary>
     Private Function ResetUserAccountForNewVersion() As Boolean
         Dim cnsAccessDBPath As String
-        Dim cnsAccessDB As String
         Dim strPassword As String
         Dim result As Object
 
@@ -201,7 +200,6 @@ Public Class ResetUser
                 End If
 
                 cnsAccessDBPath = Path.GetDirectoryName(Me.txtDatabaseLocation.Text.Trim())
-                cnsAccessDB = GlobalVariables.g_cns & Me.txtDatabaseLocation.Text.Trim()
                 ' Only the folder of the entered path is used; the file opened is always
                 ' Absplus.mdb in that folder, whatever file name was entered.
                 GlobalVariables.g_OleDbConn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & cnsAccessDBPath & "\Absplus.mdb; Jet OLEDB:Database Password=" & GlobalVariables.g_DBPassword & ";"
