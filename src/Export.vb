@@ -99,24 +99,24 @@ Public Class Export
             ' If the table has more than 26 columns, such as 30, the A1Style will be like "AD1".
             'hence, the substring for the first character will be A
             ' the substring for the 2nd Character will be D
-            Dim tempStr1 As String = String.Empty
+            Dim lastColumnLetters As String = String.Empty
             'Storing all Letters of A1 style 
             Dim a1StyleLetter As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-            'Temporary length stroing variable
-            Dim tempLen As Integer = a1StyleLetter.Length
-            If DT.Columns.Count > tempLen Then
-                tempStr1 = a1StyleLetter.Substring(((DT.Columns.Count - 1) \ tempLen) - 1, 1)
+            'Number of letters in the alphabet
+            Dim letterCount As Integer = a1StyleLetter.Length
+            If DT.Columns.Count > letterCount Then
+                lastColumnLetters = a1StyleLetter.Substring(((DT.Columns.Count - 1) \ letterCount) - 1, 1)
             End If
             ' Handles up to 702 columns (ZZ); e.g. 53 columns gives 52 \ 26 - 1 = 1 ("B") and 52
             ' Mod 26 = 0 ("A"), so "BA".
-            tempStr1 = tempStr1 + a1StyleLetter.Substring(((DT.Columns.Count - 1) Mod tempLen), 1)
-            'Storing the A1 style string , First letter will be Previous column's Alphabeth variable tempStr1
+            lastColumnLetters = lastColumnLetters + a1StyleLetter.Substring(((DT.Columns.Count - 1) Mod letterCount), 1)
+            'Storing the A1 style string , First letter will be Previous column's Alphabeth variable lastColumnLetters
             oSheet = CType(oWB.Sheets.Add(oWB.Sheets(SheetNum), , 1, Excel.XlSheetType.xlWorksheet), Excel.Worksheet)
             ' Excel rejects sheet names over 31 characters or containing characters such as / or
             ' *.
             oSheet.Name = DT.TableName
             ' The extra row is for the header: 10 rows and 30 columns give "A1:AD11".
-            RangeString = String.Format("A1:{0}{1}", tempStr1, DT.Rows.Count + 1)
+            RangeString = String.Format("A1:{0}{1}", lastColumnLetters, DT.Rows.Count + 1)
 
             oSheet.Range(RangeString).Value2 = objData
             CType(oSheet.Rows(1), Microsoft.Office.Interop.Excel.Range).Font.Bold = True
