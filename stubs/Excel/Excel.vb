@@ -34,7 +34,6 @@ End Class
 
 Public Class Workbook
     Private Const SpreadsheetNamespace As String = "urn:schemas-microsoft-com:office:spreadsheet"
-    Private _fileName As String
 
     Public ReadOnly Property Sheets As New Sheets
 
@@ -42,17 +41,8 @@ Public Class Workbook
     ''' Writes every sheet, in order, whatever FileFormat is given.
     ''' </summary>
     Public Sub SaveAs(ByVal Filename As Object, Optional ByVal FileFormat As Object = Nothing, Optional ByVal Password As Object = Nothing, Optional ByVal WriteResPassword As Object = Nothing, Optional ByVal ReadOnlyRecommended As Object = Nothing, Optional ByVal CreateBackup As Object = Nothing, Optional ByVal AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange)
-        _fileName = CStr(Filename)
-        Save()
-    End Sub
-
-    Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
-        If SaveChanges IsNot Nothing AndAlso CBool(SaveChanges) AndAlso _fileName IsNot Nothing Then Save()
-    End Sub
-
-    Private Sub Save()
         Dim ns As String = SpreadsheetNamespace
-        Using w As XmlWriter = XmlWriter.Create(_fileName, New XmlWriterSettings With {.Indent = True})
+        Using w As XmlWriter = XmlWriter.Create(CStr(Filename), New XmlWriterSettings With {.Indent = True})
             w.WriteProcessingInstruction("mso-application", "progid=""Excel.Sheet""")
             w.WriteStartElement("Workbook", ns)
             w.WriteAttributeString("xmlns", "ss", Nothing, ns)
@@ -100,6 +90,12 @@ Public Class Workbook
             Next
             w.WriteEndElement()
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Export closes without saving again, so SaveChanges is not read.
+    ''' </summary>
+    Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
     End Sub
 End Class
 
